@@ -1,0 +1,237 @@
+Imports System.Windows.Forms
+
+<ComClass(ObtaTia.ClassId, ObtaTia.InterfaceId, ObtaTia.EventsId)> _
+Public Class ObtaTia
+
+#Region "COM GUIDs"
+    ''' <summary>
+    ''' These GUIDs identify the class to COM clients; changing them breaks existing registrations.
+    ''' </summary>
+    Public Const ClassId As String = "1B883E97-B2CB-48cf-8B47-87AAA589C289"
+    Public Const InterfaceId As String = "FC8C3B3E-1D69-414e-A2FD-6394993C059A"
+    Public Const EventsId As String = "EBC6EF56-7DD5-4555-A30A-B3BC0B8E11BF"
+#End Region
+
+    ' Variables
+    Private mText As String
+    ''' <summary>
+    ''' Positions are 1-based to match InStr and Mid$.
+    ''' </summary>
+    Private mTextPointer As Integer = 1
+    Private mPrevTextPointer As Integer = 1
+    ' 0 = none 1 = SPACE 2 = CR
+    Private mPrevSeperator As Integer = 0
+    ''' <summary>
+    ''' Must be above zero before reading fields, or the pointer stops advancing through plain text.
+    ''' </summary>
+    Private mTextFieldLength As Integer
+    Private mDialogResult As Boolean
+    Private mFormTitle As String = "ObtaTia"
+
+#Region " Properties "
+
+    ' The property for the maximum length of a return Text field
+    Public Property TextFieldLength() As Integer
+        Get
+            Return mTextFieldLength
+        End Get
+        Set(ByVal Value As Integer)
+            mTextFieldLength = Value
+        End Set
+    End Property
+
+    ' The property to Set / Get the Text to be used/returned in the Navision Pad
+    Public Property Text() As String
+        Get
+            Return mText
+        End Get
+        Set(ByVal Value As String)
+            mText = Value
+        End Set
+    End Property
+
+    ' Returns True if the textpointer is at the end of the text
+    Public ReadOnly Property EOS() As Boolean
+        Get
+            ' The last field leaves the pointer at Count + 1; a line break as the final character
+            ' leaves it at Count, which also counts as the end.
+            If Count <= mTextPointer Then
+                Return True
+            Else
+                Return False
+            End If
+        End Get
+    End Property
+
+    ' The property that returns the current position of the internal text pointer
+    Public ReadOnly Property TextPointer() As Integer
+        Get
+            Return mTextPointer
+        End Get
+    End Property
+
+    ' The caption of the Navision Pad
+    Public Property FormTitle() As String
+        Get
+            Return mFormTitle
+        End Get
+        Set(ByVal Value As String)
+            mFormTitle = Value
+        End Set
+    End Property
+
+    ' Returns the length of the Text return value (if known)
+    Public ReadOnly Property Count() As Integer
+        Get
+            Return mText.Length
+        End Get
+    End Property
+
+    ' Returns True if the user clicks on OK
+    Public ReadOnly Property DialogResultOK() As Boolean
+        Get
+            Return mDialogResult
+        End Get
+    End Property
+
+#End Region
+
+#Region "Public Functions"
+
+    ' Displays the Navision Pad 
+    Public Sub ShowDialog()
+
+        Dim frmFormNavisionPad As frmNavisionPad
+
+        frmFormNavisionPad = New frmNavisionPad(Me)
+
+        frmFormNavisionPad.Text = mFormTitle
+        frmFormNavisionPad.ShowDialog()
+
+        ' The buttons' DialogResult settings decide this; closing the window any other way reads
+        ' as not OK.
+        If frmFormNavisionPad.DialogResult = DialogResult.OK Then
+            mDialogResult = True
+        Else
+            mDialogResult = False
+        End If
+
+        frmFormNavisionPad = Nothing
+
+    End Sub
+
+    ' Appends text to the variable
+    Public Sub AppendText(ByVal ptext As String)
+        mText &= ptext
+    End Sub
+
+    ' Resets the internal textpointer 
+    Public Sub ResetTextPointer()
+        mTextPointer = 1
+        mPrevSeperator = 0
+    End Sub
+
+    ' GetNextText returns the next text field and the Seperator that seperated it 
+    Public Sub GetNextTextField(ByRef ReturnText As String, ByRef ReturnSeperator As Integer)
+
+        ' The pointer stops on the separator, so the returned piece excludes it; the next call
+        ' steps past it.
+        SetTextPointer(ReturnSeperator)
+        ReturnText = Mid$(mText, mPrevTextPointer, mTextPointer - mPrevTextPointer)
+    End Sub
+
+#End Region
+
+#Region "Private Functions"
+
+    Private Sub SetTextPointer(ByRef Seperator As Integer)
+
+        Select Case mPrevSeperator
+            Case 1 ' SPACE
+                mTextPointer += 1
+            Case 2 ' CR
+                mTextPointer += 1
+        End Select
+
+        mPrevTextPointer = mTextPointer
+
+        ' Order matters: a line break within reach wins over a space, and a space only splits when
+        ' the rest is longer than the field. Example: "hello world foo" with length 10 gives
+        ' "hello" (at the space), then "world foo" (the rest fits).
+        If Not SetTextPointerToNextCR() Then
+            If (Count - mTextPointer) > TextFieldLength Then
+                If Not SetTextPointerToNextSpace() Then
+                    SetTextPointerToFieldLength()
+                    Seperator = 0
+                Else
+                    Seperator = 1
+                End If
+            Else
+                SetTextPointerToFieldLength()
+                Seperator = 0
+            End If
+        Else
+            Seperator = 2
+        End If
+
+        mPrevSeperator = Seperator
+
+    End Sub
+
+    Private Function SetTextPointerToNextCR() As Boolean
+
+        Dim CR As Integer
+        ' Only vbLf is searched; with vbCrLf line breaks the vbCr stays at the end of the piece.
+        Dim Seperator As Char = vbLf
+
+        CR = InStr(mTextPointer, mText, Seperator)
+        If CR <= 0 Then Return False 'There is no line break in the text
+        If CR - mTextPointer > mTextFieldLength Then Return False
+        mTextPointer = CR
+        Return True
+    End Function
+
+    Private Function SetTextPointerToNextSpace() As Boolean
+
+        Dim Stop_Renamed As Boolean
+        Dim Pos1 As Integer
+        Dim Pos0 As Integer
+
+        Pos1 = mTextPointer
+        Stop_Renamed = False
+        ' Keeps the last space within TextFieldLength of the pointer, so pieces are as long as
+        ' allowed.
+        Do Until Stop_Renamed
+            Pos1 = InStr(Pos1, mText, " ")
+            If Pos1 = 0 Then
+                Stop_Renamed = True
+            ElseIf Pos1 - mTextPointer > mTextFieldLength Then
+                Stop_Renamed = True
+            Else
+                Pos0 = Pos1
+                Pos1 = Pos1 + 1
+            End If
+        Loop
+
+        Pos1 = Pos1 - 1
+
+        If Pos0 <= 0 Then Return False
+        If Pos0 - mTextPointer > mTextFieldLength Then Return False
+        mTextPointer = Pos0
+
+        Return True
+
+    End Function
+
+    Private Function SetTextPointerToFieldLength() As Boolean
+        If Count - mPrevTextPointer > mTextFieldLength Then
+            mTextPointer += mTextFieldLength
+        Else
+            mTextPointer = Count() + 1
+        End If
+
+    End Function
+
+#End Region
+
+End Class
