@@ -53,9 +53,9 @@ Public Class ObtaTia
     ' Returns True if the textpointer is at the end of the text
     Public ReadOnly Property EOS() As Boolean
         Get
-            ' The last field leaves the pointer at Count + 1; a line break as the final character
-            ' leaves it at Count, which also counts as the end.
-            If Count <= mTextPointer Then
+            ' The last field leaves the pointer at Count + 1; a line break or space as the final
+            ' character leaves it at Count, on that separator, which also counts as the end.
+            If Count < mTextPointer OrElse (Count = mTextPointer AndAlso mPrevSeperator <> 0) Then
                 Return True
             Else
                 Return False
@@ -159,7 +159,7 @@ Public Class ObtaTia
         ' the rest is longer than the field. Example: "hello world foo" with length 10 gives
         ' "hello" (at the space), then "world foo" (the rest fits).
         If Not SetTextPointerToNextCR() Then
-            If (Count - mTextPointer) > TextFieldLength Then
+            If (Count - mTextPointer + 1) > TextFieldLength Then
                 If Not SetTextPointerToNextSpace() Then
                     SetTextPointerToFieldLength()
                     Seperator = 0
@@ -224,7 +224,7 @@ Public Class ObtaTia
     End Function
 
     Private Function SetTextPointerToFieldLength() As Boolean
-        If Count - mPrevTextPointer > mTextFieldLength Then
+        If Count - mPrevTextPointer + 1 > mTextFieldLength Then
             mTextPointer += mTextFieldLength
         Else
             mTextPointer = Count() + 1

@@ -70,6 +70,10 @@ Public Class TextTests
     <InlineData("one two three four" & vbLf, "one two:1|three four:2")>
     <InlineData("abcdefghijklmnopqrstuvwxy", "abcdefghij:0|klmnopqrst:0|uvwxy:0")>
     <InlineData("", "")>
+    <InlineData("hello world", "hello:1|world:0")>
+    <InlineData("abcdefghijk", "abcdefghij:0|k:0")>
+    <InlineData("a", "a:0")>
+    <InlineData("abc" & vbLf, "abc:2")>
     Public Sub SplitRules(ByVal text As String, ByVal expected As String)
         Dim pad As New ObtaTia.ObtaTia With {.Text = text, .TextFieldLength = 10}
         Dim fields As New List(Of String), field As String = "", separator As Integer
