@@ -116,6 +116,7 @@ Public Class ObtaTia
             mDialogResult = False
         End If
 
+        frmFormNavisionPad.Dispose()
         frmFormNavisionPad = Nothing
 
     End Sub
