@@ -194,31 +194,31 @@ Public Class ObtaTia
 
     Private Function SetTextPointerToNextSpace() As Boolean
 
-        Dim Stop_Renamed As Boolean
-        Dim Pos1 As Integer
-        Dim Pos0 As Integer
+        Dim Done As Boolean
+        Dim NextSpace As Integer
+        Dim LastSpace As Integer
 
-        Pos1 = mTextPointer
-        Stop_Renamed = False
+        NextSpace = mTextPointer
+        Done = False
         ' Keeps the last space within TextFieldLength of the pointer, so pieces are as long as
         ' allowed.
-        Do Until Stop_Renamed
-            Pos1 = InStr(Pos1, mText, " ")
-            If Pos1 = 0 Then
-                Stop_Renamed = True
-            ElseIf Pos1 - mTextPointer > mTextFieldLength Then
-                Stop_Renamed = True
+        Do Until Done
+            NextSpace = InStr(NextSpace, mText, " ")
+            If NextSpace = 0 Then
+                Done = True
+            ElseIf NextSpace - mTextPointer > mTextFieldLength Then
+                Done = True
             Else
-                Pos0 = Pos1
-                Pos1 = Pos1 + 1
+                LastSpace = NextSpace
+                NextSpace = NextSpace + 1
             End If
         Loop
 
-        Pos1 = Pos1 - 1
+        NextSpace = NextSpace - 1
 
-        If Pos0 <= 0 Then Return False
-        If Pos0 - mTextPointer > mTextFieldLength Then Return False
-        mTextPointer = Pos0
+        If LastSpace <= 0 Then Return False
+        If LastSpace - mTextPointer > mTextFieldLength Then Return False
+        mTextPointer = LastSpace
 
         Return True
 
