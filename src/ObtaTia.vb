@@ -224,14 +224,14 @@ Public Class ObtaTia
 
     End Function
 
-    Private Function SetTextPointerToFieldLength() As Boolean
+    Private Sub SetTextPointerToFieldLength()
         If Count - mPrevTextPointer + 1 > mTextFieldLength Then
             mTextPointer += mTextFieldLength
         Else
             mTextPointer = Count() + 1
         End If
 
-    End Function
+    End Sub
 
 #End Region
 
